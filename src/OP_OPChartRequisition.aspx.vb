@@ -316,7 +316,7 @@ Partial Public Class OP_OPChartRequisition
         CType(ctrFoot.FindControl("txtfooterPName"), HtmlInputText).Value = ""
         CType(ctrFoot.FindControl("txtfooterRemarks"), HtmlInputText).Value = ""
         ctrFoot = Nothing
-        txtMsgDate.Value = Date.Now.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+        txtMsgDate.Value = Date.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
 
     End Sub
 

@@ -1,6 +1,7 @@
 Namespace ASP
     Public Class op_opchartrequisition_aspx
         Inherits Global.OP_OPChartRequisition
+        Implements Global.System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
