@@ -1,0 +1,32 @@
+#!/usr/bin/env bash
+# ./run.sh start: builds, loads the database and serves the site until stopped.
+# ./run.sh test:  the same, then runs the tests against it and stops the site.
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+mode=${1:-start}
+
+dotnet build src/App.vbproj -nologo -v q
+[ "$mode" = test ] && dotnet build tests/Tests.vbproj -nologo -v q
+
+pg_ctlcluster 15 main start 2>/dev/null || true
+su postgres -c psql <<'SQL' >/dev/null
+SELECT 'CREATE ROLE chartreq LOGIN PASSWORD ''chartreq''' WHERE NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'chartreq') \gexec
+SELECT 'CREATE DATABASE chartreq OWNER chartreq' WHERE NOT EXISTS (SELECT FROM pg_database WHERE datname = 'chartreq') \gexec
+SQL
+PGOPTIONS=--client-min-messages=warning PGPASSWORD=chartreq psql -q -h localhost -U chartreq chartreq -v ON_ERROR_STOP=1 -f src/App_Data/schema.sql -f src/App_Data/sample.sql
+
+mkdir -p .run
+fastcgi-mono-server4 /applications=/:"$PWD/src/" /socket=tcp:127.0.0.1:9086 > .run/mono.log 2>&1 &
+site=$!
+nginx -p "$PWD/" -c nginx.conf &
+web=$!
+trap 'kill $site $web 2>/dev/null' EXIT
+for i in $(seq 120); do curl -sf -o /dev/null http://127.0.0.1:8086/Login.aspx && break; sleep 1; done
+
+if [ "$mode" = test ]; then
+    mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Tests.dll
+else
+    echo "Open http://127.0.0.1:8086/Login.aspx?UserCode=U001&UserName=Anil%20Kumar&HoCode=H1 (Ctrl+C stops the site)"
+    wait
+fi
