@@ -25,7 +25,7 @@ trap 'kill $site $web 2>/dev/null' EXIT
 for i in $(seq 120); do curl -sf -o /dev/null http://127.0.0.1:8086/Login.aspx && break; sleep 1; done
 
 if [ "$mode" = test ]; then
-    mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Tests.dll
+    mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe tests/bin/Tests.dll
 else
     echo "Open http://127.0.0.1:8086/Login.aspx?UserCode=U001&UserName=Anil%20Kumar&HoCode=H1 (Ctrl+C stops the site)"
     wait
