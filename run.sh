@@ -3,13 +3,12 @@
 # ./run.sh test:  the same, then runs the tests against it and stops the site.
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
 mode=${1:-start}
 
 dotnet build src/App.vbproj -nologo -v q
 [ "$mode" = test ] && dotnet build tests/Tests.vbproj -nologo -v q
 
-pg_ctlcluster 15 main start 2>/dev/null || true
+pg_ctlcluster 15 main start >/dev/null 2>&1 || true
 su postgres -c psql <<'SQL' >/dev/null
 SELECT 'CREATE ROLE chartreq LOGIN PASSWORD ''chartreq''' WHERE NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'chartreq') \gexec
 SELECT 'CREATE DATABASE chartreq OWNER chartreq' WHERE NOT EXISTS (SELECT FROM pg_database WHERE datname = 'chartreq') \gexec
