@@ -58,8 +58,9 @@ Public Class PageClient
         For i As Integer = 0 To nameValues.Length - 1 Step 2
             form(Attribute(Input(nameValues(i)), "name")) = nameValues(i + 1)
         Next
-        Dim targetName As String = Attribute(Input(target), "name")
-        If Attribute(Input(target), "type") = "image" Then
+        Dim targetTag As String = Input(target)
+        Dim targetName As String = Attribute(targetTag, "name")
+        If Attribute(targetTag, "type") = "image" Then
             form(targetName & ".x") = "8"
             form(targetName & ".y") = "8"
         Else
