@@ -241,11 +241,14 @@ Partial Public Class OP_OPChartRequisition
                         RptAddItems.DataBind()
                         DefaultFillRepater()
                     End If
+                    hdnMode.Value = "0"
                     RptAddItems.Controls(RptAddItems.Controls.Count - 1).Controls(0).FindControl("txtfooterPid").Focus()
 
                 Case "ClearTxt"
                     Dim ctrFooterClr As Control = RptAddItems.Controls(RptAddItems.Controls.Count - 1).Controls(0)
                     CType(ctrFooterClr.FindControl("txtfooterPid"), HtmlInputText).Value = ""
+                    CType(ctrFooterClr.FindControl("txtfooterPid"), HtmlInputText).Disabled = False
+                    hdnMode.Value = "0"
                     CType(ctrFooterClr.FindControl("txtfooterPName"), HtmlInputText).Value = ""
                     CType(ctrFooterClr.FindControl("txtfooterRemarks"), HtmlInputText).Value = ""
                     ctrFooterClr = Nothing
@@ -347,7 +350,7 @@ Partial Public Class OP_OPChartRequisition
                 For ichIssItms = 0 To RptAddItems.Items.Count - 1
 
                     Dim _ChartRequestDto As New ChartRequestDto()
-                    _genFn.ConvertToDate(txtMsgDate.Value.Trim() & " " & TimeOfDay.ToString("hh:mm:ss tt"), _ChartRequestDto.RRD_DATE, "dd/MM/yyyy hh:mm:ss tt")
+                    _genFn.ConvertToDate(txtMsgDate.Value.Trim() & " " & TimeOfDay.ToString("hh:mm:ss tt", System.Globalization.CultureInfo.InvariantCulture), _ChartRequestDto.RRD_DATE, "dd/MM/yyyy hh:mm:ss tt")
                     _ChartRequestDto.OU_CODE = hidOutCode.Value
                     _ChartRequestDto.RRC_MHCODE = Session("HoCode").ToString().Trim
                     _ChartRequestDto.US_CODE = Session("UserCode").ToString().Trim
@@ -372,6 +375,7 @@ Partial Public Class OP_OPChartRequisition
                     RptAddItems.DataSource = Nothing
                     RptAddItems.DataBind()
                     DefaultFillRepater()
+                    hdnMode.Value = "0"
                     txtOutlet.Value = ""
                     txtOutlet.Focus()
                 Else

@@ -108,6 +108,13 @@ Public Class JobTests
         page.PostBack("ctl01$imgDelete")
         Assert.Equal(0, page.ListedRows())
         Assert.Equal("", page.Value("txtfooterPid"))
+
+        page = Listed("P1001", "P1004")
+        page.PostBack("ctl01$ImageButton1")
+        page.PostBack("ctl02$imgDelete")
+        page.PostBack("btnPtFill", "txtfooterPid", "P1001")
+        page.PostBack("imgAdd")
+        Assert.Contains("ShowError('Warning','Patient duplicate ');", page.Html)
     End Sub
 
     <Fact>
@@ -117,6 +124,14 @@ Public Class JobTests
         Assert.Equal("", page.Value("txtfooterPid"))
         Assert.Equal("", page.Value("txtfooterPName"))
         Assert.Equal("", page.Value("txtfooterRemarks"))
+
+        page = Listed("P1001")
+        page.PostBack("ctl01$ImageButton1")
+        page.PostBack("ImageButton4")
+        Assert.False(page.IsDisabled("txtfooterPid"))
+        page.PostBack("btnPtFill", "txtfooterPid", "P1001")
+        page.PostBack("imgAdd")
+        Assert.Contains("ShowError('Warning','Patient duplicate ');", page.Html)
     End Sub
 
     <Fact>
@@ -132,9 +147,15 @@ Public Class JobTests
         Dim remark As String = "save " & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim page As PageClient = Fetched("P1004", remark)
         page.PostBack("imgAdd")
+        page.PostBack("ctl01$ImageButton1")
         page.PostBack("btnSave", "txtOutlet", "OPD1", "hidOutCode", "OPD1")
         Assert.Contains("ShowError('Info','Data saved successfully')", page.Html)
         Assert.Equal(0, page.ListedRows())
+        For Each attempt As Integer In {1, 2}
+            page.PostBack("btnPtFill", "txtfooterPid", "P1001")
+            page.PostBack("imgAdd")
+        Next
+        Assert.Equal(1, page.ListedRows())
 
         Dim saved As DataTable = SqlHelper.GetDataTable("SELECT * FROM chart_request WHERE rrc_desc = $1", remark)
         Assert.Equal(1, saved.Rows.Count)
