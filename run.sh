@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# ./run.sh start: builds, loads the database and serves the site until stopped.
+# ./run.sh start: builds, loads the database if it is empty and serves the site until stopped.
 # ./run.sh test:  the same, then runs the tests against it and stops the site.
 set -euo pipefail
 cd "$(dirname "$0")"
@@ -13,7 +13,9 @@ su postgres -c psql <<'SQL' >/dev/null
 SELECT 'CREATE ROLE chartreq LOGIN PASSWORD ''chartreq''' WHERE NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'chartreq') \gexec
 SELECT 'CREATE DATABASE chartreq OWNER chartreq' WHERE NOT EXISTS (SELECT FROM pg_database WHERE datname = 'chartreq') \gexec
 SQL
-PGOPTIONS=--client-min-messages=warning PGPASSWORD=chartreq psql -q -h localhost -U chartreq chartreq -v ON_ERROR_STOP=1 -f src/App_Data/schema.sql -f src/App_Data/sample.sql
+if [ -z "$(PGPASSWORD=chartreq psql -h localhost -U chartreq chartreq -tAc "SELECT to_regclass('patients')")" ]; then
+    PGOPTIONS=--client-min-messages=warning PGPASSWORD=chartreq psql -q -h localhost -U chartreq chartreq -v ON_ERROR_STOP=1 -f src/App_Data/schema.sql -f src/App_Data/sample.sql
+fi
 
 mkdir -p .run
 fastcgi-mono-server4 /applications=/:"$PWD/src/" /socket=tcp:127.0.0.1:9086 > .run/mono.log 2>&1 &
