@@ -15,11 +15,16 @@ Public Class JobTests
     Private Shared Function Listed(ByVal ParamArray patientIds() As String) As PageClient
         Dim page As PageClient = PageClient.SignIn("U001")
         For Each patientId As String In patientIds
-            page.PostBack("btnPtFill", "txtfooterPid", patientId)
-            page.PostBack("imgAdd", "txtfooterRemarks", "remark " & patientId)
+            Add(page, patientId, "remark " & patientId)
         Next
         Return page
     End Function
+
+    ''' <summary>Fetches the patient into the entry row and adds it to the list.</summary>
+    Private Shared Sub Add(ByVal page As PageClient, ByVal patientId As String, Optional ByVal remarks As String = "")
+        page.PostBack("btnPtFill", "txtfooterPid", patientId)
+        page.PostBack("imgAdd", "txtfooterRemarks", remarks)
+    End Sub
 
     <Fact>
     Public Sub OpenThePage()
@@ -75,8 +80,7 @@ Public Class JobTests
         page.PostBack("imgAdd")
         Assert.Contains("ShowError('Warning','Patient ID cannot be blank');", page.Html)
 
-        page.PostBack("btnPtFill", "txtfooterPid", "P1001")
-        page.PostBack("imgAdd")
+        Add(page, "P1001")
         Assert.Contains("ShowError('Warning','Patient duplicate ');", page.Html)
         Assert.Equal(1, page.ListedRows())
     End Sub
@@ -112,8 +116,7 @@ Public Class JobTests
         page = Listed("P1001", "P1004")
         page.PostBack("ctl01$ImageButton1")
         page.PostBack("ctl02$imgDelete")
-        page.PostBack("btnPtFill", "txtfooterPid", "P1001")
-        page.PostBack("imgAdd")
+        Add(page, "P1001")
         Assert.Contains("ShowError('Warning','Patient duplicate ');", page.Html)
     End Sub
 
@@ -129,8 +132,7 @@ Public Class JobTests
         page.PostBack("ctl01$ImageButton1")
         page.PostBack("ImageButton4")
         Assert.False(page.IsDisabled("txtfooterPid"))
-        page.PostBack("btnPtFill", "txtfooterPid", "P1001")
-        page.PostBack("imgAdd")
+        Add(page, "P1001")
         Assert.Contains("ShowError('Warning','Patient duplicate ');", page.Html)
     End Sub
 
@@ -151,10 +153,8 @@ Public Class JobTests
         page.PostBack("btnSave", "txtOutlet", "OPD1", "hidOutCode", "OPD1")
         Assert.Contains("ShowError('Info','Data saved successfully')", page.Html)
         Assert.Equal(0, page.ListedRows())
-        For Each attempt As Integer In {1, 2}
-            page.PostBack("btnPtFill", "txtfooterPid", "P1001")
-            page.PostBack("imgAdd")
-        Next
+        Add(page, "P1001")
+        Add(page, "P1001")
         Assert.Equal(1, page.ListedRows())
 
         Dim saved As DataTable = SqlHelper.GetDataTable("SELECT * FROM chart_request WHERE rrc_desc = $1", remark)
