@@ -13,8 +13,9 @@ su postgres -c psql <<'SQL' >/dev/null
 SELECT 'CREATE ROLE chartreq LOGIN PASSWORD ''chartreq''' WHERE NOT EXISTS (SELECT FROM pg_roles WHERE rolname = 'chartreq') \gexec
 SELECT 'CREATE DATABASE chartreq OWNER chartreq' WHERE NOT EXISTS (SELECT FROM pg_database WHERE datname = 'chartreq') \gexec
 SQL
-if [ -z "$(PGPASSWORD=chartreq psql -h localhost -U chartreq chartreq -tAc "SELECT to_regclass('patients')")" ]; then
-    PGOPTIONS=--client-min-messages=warning PGPASSWORD=chartreq psql -q -h localhost -U chartreq chartreq -v ON_ERROR_STOP=1 -f src/App_Data/schema.sql -f src/App_Data/sample.sql
+export PGHOST=localhost PGUSER=chartreq PGPASSWORD=chartreq PGDATABASE=chartreq
+if [ -z "$(psql -tAc "SELECT to_regclass('patients')")" ]; then
+    PGOPTIONS=--client-min-messages=warning psql -q -v ON_ERROR_STOP=1 -f src/App_Data/schema.sql -f src/App_Data/sample.sql
 fi
 
 mkdir -p .run
