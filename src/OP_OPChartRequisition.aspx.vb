@@ -65,14 +65,14 @@ Partial Public Class OP_OPChartRequisition
     Protected Sub btnchart_ServerClick(sender As Object, e As EventArgs) Handles btnchart.ServerClick
         Try
             FillRepater()
-            Dim intPatientNo As String = hfPatientID.Value
-            Dim dtPharmA As New DataTable
-            dtPharmA = New OutPatientBLL().CheckChartOut(intPatientNo)
-            If dtPharmA.Rows.Count > 0 Then
-                rptChartoutDet.DataSource = dtPharmA
+            Dim strPatientID As String = hfPatientID.Value
+            Dim dtChartOut As New DataTable
+            dtChartOut = New OutPatientBLL().CheckChartOut(strPatientID)
+            If dtChartOut.Rows.Count > 0 Then
+                rptChartoutDet.DataSource = dtChartOut
                 rptChartoutDet.DataBind()
             Else
-                rptChartoutDet.DataSource = dtPharmA
+                rptChartoutDet.DataSource = dtChartOut
                 rptChartoutDet.DataBind()
             End If
             _genFn.RunScript(Me, "setchartoutlist();", True)
@@ -133,7 +133,7 @@ Partial Public Class OP_OPChartRequisition
                             End If
                             drRow("VSl") = _VSlNo
                             drRow("PID") = CType(.Items(i).FindControl("txtPid"), HtmlInputText).Value
-                            drRow("PName") = CType(.Items(i).FindControl("TxtPName"), HtmlInputText).Value
+                            drRow("PName") = CType(.Items(i).FindControl("txtPName"), HtmlInputText).Value
                             drRow("Remarks") = CType(.Items(i).FindControl("txtRemarks"), HtmlInputText).Value
 
                             dtItems.Rows.Add(drRow)
@@ -162,7 +162,7 @@ Partial Public Class OP_OPChartRequisition
 
 
                     drRow("PID") = CType(ctrFoot.FindControl("txtfooterPid"), HtmlInputText).Value
-                    drRow("PName") = CType(ctrFoot.FindControl("TxtfooterPName"), HtmlInputText).Value
+                    drRow("PName") = CType(ctrFoot.FindControl("txtfooterPName"), HtmlInputText).Value
                     drRow("Remarks") = CType(ctrFoot.FindControl("txtfooterRemarks"), HtmlInputText).Value
 
                     If _IsInEdit = 1 Then
