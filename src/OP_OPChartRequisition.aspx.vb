@@ -6,13 +6,11 @@ Imports System.Data.SqlClient
 Imports Cylaza.Mediware.CAS.Domain
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware
-Imports System.Text
 
 
 Partial Public Class OP_OPChartRequisition
     Inherits System.Web.UI.Page
     Private _genFn As New GenFunction
-    Private _appLogDto As New ApplogDto
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -35,7 +33,6 @@ Partial Public Class OP_OPChartRequisition
     Private Sub DefaultFillRepater()
 
         Dim dt As New DataTable
-        Dim objGenFn As New GenFunction
 
         dt.Columns.Add("Sl")
         dt.Columns.Add("PID")
@@ -52,7 +49,6 @@ Partial Public Class OP_OPChartRequisition
 
     Private Sub FillRepater()
         Dim ChartoutDetails As New DataTable
-        Dim objGenFn As New GenFunction
 
         ChartoutDetails.Columns.Add("takenby")
         ChartoutDetails.Columns.Add("ouc_desc")
@@ -83,15 +79,11 @@ Partial Public Class OP_OPChartRequisition
 
     Protected Sub RptAddItems_ItemCommand(source As Object, e As RepeaterCommandEventArgs) Handles RptAddItems.ItemCommand
         Try
-            Dim _ItemsExists As Boolean = False
             Dim dtItems As New DataTable
             Dim drRow As DataRow
             Dim _SlNo As Integer = 0
             Dim _IsInEdit As Integer = 0
             Dim _VSlNo As Integer = 0
-            Dim _SelIndex As Integer = 0
-
-            Dim _genFn As New GenFunction
 
             dtItems.Columns.Add("Sl")
             dtItems.Columns.Add("PID")
@@ -276,10 +268,8 @@ Partial Public Class OP_OPChartRequisition
 
     Protected Sub btnPtFill_ServerClick(sender As Object, e As EventArgs) Handles btnPtFill.ServerClick
         ' split value(repeater focused control) to get 1st is row count n 2nd is control id of a row             
-        Dim _OPAdvanceBLL As New OPAdvanceBLL()
         Dim _PatientBLL As New PatientBLL()
         Dim _dtPatient As New DataTable()
-        Dim _OutPatientBLL As New OutPatientBLL()
         Try
             _genFn.CheckSession()
             Dim ctrFoot As Control = RptAddItems.Controls(RptAddItems.Controls.Count - 1).Controls(0)
@@ -328,7 +318,6 @@ Partial Public Class OP_OPChartRequisition
         Dim saveStatus As Boolean
         Dim lstChartRequest As New List(Of ChartRequestDto)
         Dim _OutPatientBLL As New OutPatientBLL()
-        Dim _PatientBLL As New PatientBLL()
         Dim dtCurDate As DateTime
 
         Try
@@ -401,9 +390,6 @@ Partial Public Class OP_OPChartRequisition
 
     Private Sub EditDelRights()
 
-        Dim objMenuBLL As New MenuBLL
-        Dim dtFunctionRights As New DataTable
-        Dim _StringBuilder As New StringBuilder()
         Dim _UserrightsDto As New UserRightsDto
         Dim objUserProfileDAL As New CAS.SqlDataLayer.UserProfileDAL
         Dim StrModuleCode As String = Request("Module")

@@ -4,9 +4,6 @@ Imports Npgsql
 
 Namespace Cylaza.Mediware.CAS.Core
 
-    Public Class MenuBLL
-    End Class
-
     Public Class PatientBLL
 
         ''' <summary>The typed patient ID in the form patients are stored in.</summary>

@@ -1,8 +1,5 @@
 Namespace Cylaza.Mediware.CAS.Domain
 
-    Public Class ApplogDto
-    End Class
-
     Public Class ChartRequestDto
         Public Property RRD_DATE As Date
         Public Property OU_CODE As String
