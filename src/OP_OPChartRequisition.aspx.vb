@@ -125,7 +125,7 @@ Partial Public Class OP_OPChartRequisition
                             End If
                             drRow("VSl") = _VSlNo
                             drRow("PID") = CType(.Items(i).FindControl("txtPid"), HtmlInputText).Value
-                            drRow("PName") = CType(.Items(i).FindControl("txtPName"), HtmlInputText).Value
+                            drRow("PName") = CType(.Items(i).FindControl("TxtPName"), HtmlInputText).Value
                             drRow("Remarks") = CType(.Items(i).FindControl("txtRemarks"), HtmlInputText).Value
 
                             dtItems.Rows.Add(drRow)
@@ -190,7 +190,7 @@ Partial Public Class OP_OPChartRequisition
                                 CType(ctrFooter.FindControl("footerslno"), HtmlInputHidden).Value = CType(RptAddItems.Items(SelIndex).FindControl("slnohidden"), HtmlInputHidden).Value
                                 CType(ctrFooter.FindControl("txtfooterPid"), HtmlInputText).Value = CType(RptAddItems.Items(SelIndex).FindControl("txtPid"), HtmlInputText).Value
                                 CType(ctrFooter.FindControl("txtfooterPid"), HtmlInputText).Disabled = True
-                                CType(ctrFooter.FindControl("txtfooterPName"), HtmlInputText).Value = CType(RptAddItems.Items(SelIndex).FindControl("txtPName"), HtmlInputText).Value
+                                CType(ctrFooter.FindControl("txtfooterPName"), HtmlInputText).Value = CType(RptAddItems.Items(SelIndex).FindControl("TxtPName"), HtmlInputText).Value
                                 CType(ctrFooter.FindControl("txtfooterRemarks"), HtmlInputText).Value = CType(RptAddItems.Items(SelIndex).FindControl("txtRemarks"), HtmlInputText).Value
                                 CType(ctrFooter.FindControl("HidSaved"), HtmlInputHidden).Value = CType(RptAddItems.Items(SelIndex).FindControl("HidSaved"), HtmlInputHidden).Value
                                 CType(ctrFooter.FindControl("hidRemoved"), HtmlInputHidden).Value = CType(RptAddItems.Items(SelIndex).FindControl("hidRemoved"), HtmlInputHidden).Value
@@ -216,7 +216,7 @@ Partial Public Class OP_OPChartRequisition
                     For iLoop = 0 To RptAddItems.Items.Count - 1
                         If CType(RptAddItems.Items(iLoop).FindControl("slnohidden"), HtmlInputHidden).Value <> e.CommandArgument.ToString() Then
                             Dim txtPid As String = CType(RptAddItems.Items(iLoop).FindControl("txtPid"), HtmlInputText).Value.Trim()
-                            Dim txtPName As String = CType(RptAddItems.Items(iLoop).FindControl("txtPName"), HtmlInputText).Value.Trim()
+                            Dim txtPName As String = CType(RptAddItems.Items(iLoop).FindControl("TxtPName"), HtmlInputText).Value.Trim()
                             Dim txtRemarks As String = CType(RptAddItems.Items(iLoop).FindControl("txtRemarks"), HtmlInputText).Value.Trim()
 
                             IntSlno = IntSlno + 1
